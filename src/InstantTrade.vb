@@ -412,6 +412,60 @@ Public Class InstantTrade
     Dim Detail As DetailIndex
 
     ''' <summary>
+    ''' Draws one candlestick a day from dt's Date, Open, High, Low and Close columns on a date axis.
+    ''' The curve is made on the first call; later calls refill splOHLC, which DownloadButton_Click
+    ''' has cleared.
+    ''' </summary>
+    Private Sub CreateChartOHLC(ByVal zgc As ZedGraphControl, ByVal dt As DataTable)
+        If splOHLC Is Nothing Then
+            myPaneOHLC = zgc.GraphPane
+            myPaneOHLC.XAxis.Type = AxisType.Date
+            splOHLC = New StockPointList()
+            myPaneOHLC.AddJapaneseCandleStick("OHLC", splOHLC)
+        End If
+
+        For Each row In dt.Rows
+            dtData = CDate(row("Date"))
+            graphData = New XDate(dtData)
+            graphX = graphData
+            ' Val reads the CSV's decimal point whatever the culture.
+            splOHLC.Add(graphX, Val(row("High")), Val(row("Low")), Val(row("Open")), Val(row("Close")), Val(row("Volume")))
+        Next
+
+        zgc.AxisChange()
+        zgc.Invalidate()
+    End Sub
+
+    ''' <summary>
+    ''' Draws the daily Close (list) and its moving average over MovAveNumericUpDown.Value days
+    ''' (list2), which starts on the first day that has that many closes behind it.
+    ''' </summary>
+    Private Sub CreateMMChart(ByVal zgc As ZedGraphControl, ByVal dt As DataTable)
+        If myPaneMM Is Nothing Then
+            myPaneMM = zgc.GraphPane
+            myPaneMM.XAxis.Type = AxisType.Date
+            myPaneMM.AddCurve("Close", list, Color.Blue, SymbolType.None)
+            myPaneMM.AddCurve("Moving average", list2, Color.Red, SymbolType.None)
+        End If
+
+        Dim days As Integer = MovAveNumericUpDown.Value
+        Dim sum As Double = 0
+        Dim i As Integer
+        For i = 0 To dt.Rows.Count - 1
+            dtData = CDate(dt.Rows(i)("Date"))
+            graphData = New XDate(dtData)
+            graphX = graphData
+            list.Add(graphX, Val(dt.Rows(i)("Close")))
+            sum += list(i).Y
+            If i >= days Then sum -= list(i - days).Y
+            If i >= days - 1 Then list2.Add(graphX, sum / days)
+        Next
+
+        zgc.AxisChange()
+        zgc.Invalidate()
+    End Sub
+
+    ''' <summary>
     ''' Opens the shared detail window for the first watched symbol. The other two chart clicks do
     ''' the same for their own symbols.
     ''' </summary>
