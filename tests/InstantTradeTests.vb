@@ -265,4 +265,30 @@ Public Class InstantTradeTests
                    End Using
                End Sub)
     End Sub
+
+    <Fact>
+    Sub FailedDownloadsWarnAndKeepImageOrLeaveGraphEmpty()
+        Ui.Run(Sub()
+                   Using f As New InstantTrade()
+                       f.Show()
+                       Ui.NoDialog(Sub() Ui.Click(f.InsTradeChart1))
+                       Dim detail = Application.OpenForms.OfType(Of DetailIndex)().Single()
+                       Dim shown = detail.StockPicture.Image
+                       Dim proxy = Net.WebRequest.DefaultWebProxy
+                       ' Nothing listens on port 1, so every download fails.
+                       Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:1")
+                       Try
+                           Dim imageError = Ui.WithDialog(Sub() detail.Button1y.PerformClick(), Sub(d) d.Close())
+                           Assert.StartsWith("Download data error", Ui.MessageText(imageError))
+                           Assert.Same(shown, detail.StockPicture.Image)
+                           f.TitoloComboBox.Text = "^DJI"
+                           Dim historyError = Ui.WithDialog(Sub() f.DownloadButton.PerformClick(), Sub(d) d.Close())
+                           Assert.StartsWith("Download data error", Ui.MessageText(historyError))
+                           Assert.Equal(0, f.DataOHLCGraph.GraphPane.CurveList.Single().Points.Count)
+                       Finally
+                           Net.WebRequest.DefaultWebProxy = proxy
+                       End Try
+                   End Using
+               End Sub)
+    End Sub
 End Class
