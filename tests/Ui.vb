@@ -2,8 +2,6 @@ Imports System.Net
 Imports System.Reflection
 Imports System.Threading
 
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' Runs each test's windows on a thread of their own, with the quote servers' stand-in as proxy.
 ''' </summary>
