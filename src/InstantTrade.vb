@@ -353,8 +353,6 @@ Public Class InstantTrade
         My.Settings.IstantStock1 = InstTradeIndex1.Text
         My.Settings.IstantStock2 = InstTradeIndex2.Text
         My.Settings.IstantStock3 = InstTradeIndex3.Text
-        ' Assigned as well, since under Mono a user setting that was only read is saved empty.
-        My.Settings.StockIndexList = My.Settings.StockIndexList
         Application.Exit()
     End Sub
 

@@ -50,7 +50,10 @@ Public Class InstantTradeTests
         Assert.True(running)
     End Sub
 
-    ''' <summary>Deletes the saved settings, so that all hold their defaults again.</summary>
+    ''' <summary>
+    ''' Deletes the saved settings, so that all hold their defaults again, and has this thread's
+    ''' My.Application save them at shutdown, as the program's one thread does.
+    ''' </summary>
     Private Shared Sub ForgetSettings()
         ' Mono keeps them in LocalApplicationData/company/assembly_StrongName_hash/user.config.
         For Each company In Directory.GetDirectories(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData))
@@ -58,6 +61,7 @@ Public Class InstantTradeTests
                 Directory.Delete(saved, True)
             Next
         Next
+        GetType(Global.elnetro.InstantTrade.My.MySettings).GetField("addedHandler", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, False)
         Global.elnetro.InstantTrade.My.Settings.Reload()
     End Sub
 
@@ -70,11 +74,27 @@ Public Class InstantTradeTests
                                       f.InstTradeIndex1.Text = "MSFT"
                                       f.ExitButton.PerformClick()
                                   End Sub)
-                       ' What My.Application does at shutdown, then what the next start reads.
-                       Global.elnetro.InstantTrade.My.Settings.Save()
+                       ' What the next start reads.
                        Global.elnetro.InstantTrade.My.Settings.Reload()
                        Assert.Equal("MSFT", Global.elnetro.InstantTrade.My.Settings.IstantStock1)
                        Assert.Equal("^IXIC", Global.elnetro.InstantTrade.My.Settings.IstantStock2)
+                       Assert.Equal("FTSEMIB.MI,^DJI,^NDX,^N225,000001.SS,^BVSP,ITLMS.MI,MSFT,^GDAXI,^FCHI", Global.elnetro.InstantTrade.My.Settings.StockIndexList)
+                   Finally
+                       ForgetSettings()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub CloseBoxKeepsDefaultSettings()
+        Ui.Run(Sub()
+                   Try
+                       ForgetSettings()
+                       RunProgram(Sub(f) f.Close())
+                       Global.elnetro.InstantTrade.My.Settings.Reload()
+                       Assert.Equal("FTSEMIB.MI", Global.elnetro.InstantTrade.My.Settings.IstantStock1)
+                       Assert.Equal("^IXIC", Global.elnetro.InstantTrade.My.Settings.IstantStock2)
+                       Assert.Equal("^N225", Global.elnetro.InstantTrade.My.Settings.IstantStock3)
                        Assert.Equal("FTSEMIB.MI,^DJI,^NDX,^N225,000001.SS,^BVSP,ITLMS.MI,MSFT,^GDAXI,^FCHI", Global.elnetro.InstantTrade.My.Settings.StockIndexList)
                    Finally
                        ForgetSettings()

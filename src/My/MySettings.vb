@@ -26,6 +26,10 @@ Namespace My
         ' Saves only when the project's save-on-exit option is on. Otherwise changes are lost
         ' unless Save is called explicitly.
         If My.Application.SaveMySettingsOnExit Then
+            ' Each is assigned as it stands, since under Mono a user setting that was only read is saved empty.
+            For Each setting As Global.System.Configuration.SettingsProperty In My.Settings.Properties
+                My.Settings(setting.Name) = My.Settings(setting.Name)
+            Next
             My.Settings.Save()
         End If
     End Sub
