@@ -65,41 +65,40 @@ Public Class InstantTradeTests
         Global.elnetro.InstantTrade.My.Settings.Reload()
     End Sub
 
-    <Fact>
-    Sub ExitKeepsWatchedSymbolsAndSymbolList()
+    ''' <summary>
+    ''' Runs the program from no saved settings, lets finish end it, and returns the watched symbols and
+    ''' the symbol list that the next start reads.
+    ''' </summary>
+    Private Shared Function SettingsAfterRun(ByVal finish As Action(Of InstantTrade)) As String()
+        Dim saved As String() = Nothing
         Ui.Run(Sub()
                    Try
                        ForgetSettings()
-                       RunProgram(Sub(f)
-                                      f.InstTradeIndex1.Text = "MSFT"
-                                      f.ExitButton.PerformClick()
-                                  End Sub)
-                       ' What the next start reads.
-                       Global.elnetro.InstantTrade.My.Settings.Reload()
-                       Assert.Equal("MSFT", Global.elnetro.InstantTrade.My.Settings.IstantStock1)
-                       Assert.Equal("^IXIC", Global.elnetro.InstantTrade.My.Settings.IstantStock2)
-                       Assert.Equal("FTSEMIB.MI,^DJI,^NDX,^N225,000001.SS,^BVSP,ITLMS.MI,MSFT,^GDAXI,^FCHI", Global.elnetro.InstantTrade.My.Settings.StockIndexList)
+                       RunProgram(finish)
+                       With Global.elnetro.InstantTrade.My.Settings
+                           .Reload()
+                           saved = {.IstantStock1, .IstantStock2, .IstantStock3, .StockIndexList}
+                       End With
                    Finally
                        ForgetSettings()
                    End Try
                End Sub)
+        Return saved
+    End Function
+
+    <Fact>
+    Sub ExitKeepsWatchedSymbolsAndSymbolList()
+        Assert.Equal({"MSFT", "^IXIC", "^N225", "FTSEMIB.MI,^DJI,^NDX,^N225,000001.SS,^BVSP,ITLMS.MI,MSFT,^GDAXI,^FCHI"},
+                     SettingsAfterRun(Sub(f)
+                                          f.InstTradeIndex1.Text = "MSFT"
+                                          f.ExitButton.PerformClick()
+                                      End Sub))
     End Sub
 
     <Fact>
     Sub CloseBoxKeepsDefaultSettings()
-        Ui.Run(Sub()
-                   Try
-                       ForgetSettings()
-                       RunProgram(Sub(f) f.Close())
-                       Global.elnetro.InstantTrade.My.Settings.Reload()
-                       Assert.Equal("FTSEMIB.MI", Global.elnetro.InstantTrade.My.Settings.IstantStock1)
-                       Assert.Equal("^IXIC", Global.elnetro.InstantTrade.My.Settings.IstantStock2)
-                       Assert.Equal("^N225", Global.elnetro.InstantTrade.My.Settings.IstantStock3)
-                       Assert.Equal("FTSEMIB.MI,^DJI,^NDX,^N225,000001.SS,^BVSP,ITLMS.MI,MSFT,^GDAXI,^FCHI", Global.elnetro.InstantTrade.My.Settings.StockIndexList)
-                   Finally
-                       ForgetSettings()
-                   End Try
-               End Sub)
+        Assert.Equal({"FTSEMIB.MI", "^IXIC", "^N225", "FTSEMIB.MI,^DJI,^NDX,^N225,000001.SS,^BVSP,ITLMS.MI,MSFT,^GDAXI,^FCHI"},
+                     SettingsAfterRun(Sub(f) f.Close()))
     End Sub
 
     <Fact>
