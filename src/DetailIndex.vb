@@ -45,17 +45,18 @@ Public Class DetailIndex
             _HttpWebRequest.Timeout = 10000
 
             'Request response:
-            Dim _WebResponse As WebResponse = _HttpWebRequest.GetResponse()
+            Using _WebResponse As WebResponse = _HttpWebRequest.GetResponse()
 
-            'Get the stream containing all content returned by requested server
-            Dim _DataStream As Stream = _WebResponse.GetResponseStream()
+                'Get the stream containing all content returned by requested server
+                Dim _DataStream As Stream = _WebResponse.GetResponseStream()
 
-            'Open data stream:
-            _tmpImage = Image.FromStream(_DataStream)
+                'Open data stream:
+                _tmpImage = Image.FromStream(_DataStream)
 
-            'Cleanup
-            _WebResponse.Close()
-            _WebResponse.Close()
+                'Cleanup
+                _WebResponse.Close()
+                _WebResponse.Close()
+            End Using
         Catch _Exception As Exception
             ' Error
             MessageBox.Show("Download data error from Yahoo! Finanza" + vbCrLf + vbCrLf + _

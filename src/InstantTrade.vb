@@ -188,11 +188,16 @@ Public Class InstantTrade
         Return _tmpImage
     End Function
 
+    ' True while a tick runs, so that a tick that comes while one of its message boxes is open
+    ' does nothing.
+    Private ticking As Boolean
     ''' <summary>
     ''' Refreshes the three symbols in order. The first exception aborts the remaining symbols for
     ''' this tick.
     ''' </summary>
     Private Sub tradetimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tradetimer.Tick
+        If ticking Then Exit Sub
+        ticking = True
         Try
             Dim xmlStocksDoc As New XmlDocument()
             ' Stops LoadXml from fetching any external DTD or entities named in the response.
@@ -277,6 +282,8 @@ Public Class InstantTrade
                               "Download instant data error from Yahoo! Finanza" + vbNewLine + vbNewLine + ex.ToString(), _
                               "Mini Instant trade", MessageBoxButtons.OK, MessageBoxIcon.Exclamation _
                           )
+        Finally
+            ticking = False
         End Try
 
     End Sub

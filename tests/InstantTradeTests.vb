@@ -253,9 +253,21 @@ Public Class InstantTradeTests
                    Using f As New InstantTrade()
                        f.Show()
                        f.InstTradeIndex2.Text = ""
+                       ' Ticks that come while the message is open add no second message.
+                       TradeTimer(f).Interval = 50
+                       Dim messages = 0
                        Dim tick = GetType(InstantTrade).GetMethod("tradetimer_Tick", BindingFlags.NonPublic Or BindingFlags.Instance)
-                       Dim message = Ui.WithDialog(Sub() tick.Invoke(f, {Nothing, EventArgs.Empty}), Sub(d) d.Close())
+                       Dim message = Ui.WithDialog(Sub() tick.Invoke(f, {Nothing, EventArgs.Empty}),
+                                                   Sub(d)
+                                                       TradeTimer(f).Stop()
+                                                       Dim open = Application.OpenForms.Cast(Of Form)().Where(Function(o) o.Modal).ToArray()
+                                                       messages = open.Length
+                                                       For Each box In open.Reverse()
+                                                           box.Close()
+                                                       Next
+                                                   End Sub)
                        Assert.StartsWith("Download instant data error", Ui.MessageText(message))
+                       Assert.Equal(1, messages)
                        Assert.NotEqual("0", f.InsTradeValue1.Text)
                        Assert.Equal("0", f.InsTradeValue2.Text)
                        Assert.Null(f.InsTradeChart3.Image)
@@ -285,6 +297,27 @@ Public Class InstantTradeTests
                End Sub)
     End Sub
 
+    ''' <summary>A proxy on a free port that answers every request with text that is no image.</summary>
+    Private Shared Function TextProxy() As Net.WebProxy
+        Dim listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        listener.Start()
+        Dim server As New Threading.Thread(Sub()
+                                               Do
+                                                   Using client = listener.AcceptTcpClient()
+                                                       Dim reader As New StreamReader(client.GetStream(), Text.Encoding.ASCII)
+                                                       Do While reader.ReadLine() <> ""
+                                                       Loop
+                                                       Dim answer = Text.Encoding.ASCII.GetBytes("HTTP/1.1 200 OK" & vbCrLf & "Content-Length: 8" & vbCrLf & _
+                                                           "Connection: close" & vbCrLf & vbCrLf & "no image")
+                                                       client.GetStream().Write(answer, 0, answer.Length)
+                                                   End Using
+                                               Loop
+                                           End Sub)
+        server.IsBackground = True
+        server.Start()
+        Return New Net.WebProxy("http://127.0.0.1:" & CType(listener.LocalEndpoint, Net.IPEndPoint).Port)
+    End Function
+
     <Fact>
     Sub FailedDownloadsWarnAndKeepImageOrLeaveGraphEmpty()
         Ui.Run(Sub()
@@ -294,12 +327,16 @@ Public Class InstantTradeTests
                        Dim detail = Application.OpenForms.OfType(Of DetailIndex)().Single()
                        Dim shown = detail.StockPicture.Image
                        Dim proxy = Net.WebRequest.DefaultWebProxy
-                       ' Nothing listens on port 1, so every download fails.
-                       Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:1")
+                       Net.WebRequest.DefaultWebProxy = TextProxy()
                        Try
-                           Dim imageError = Ui.WithDialog(Sub() detail.Button1y.PerformClick(), Sub(d) d.Close())
-                           Assert.StartsWith("Download data error", Ui.MessageText(imageError))
-                           Assert.Same(shown, detail.StockPicture.Image)
+                           ' Each failed chart frees its connection: more fail than the two that one server gets.
+                           For Each period In {detail.Button1y, detail.Button5y, detail.Button6m}
+                               Dim imageError = Ui.WithDialog(Sub() period.PerformClick(), Sub(d) d.Close())
+                               Assert.StartsWith("Download data error", Ui.MessageText(imageError))
+                               Assert.Same(shown, detail.StockPicture.Image)
+                           Next
+                           ' Nothing listens on port 1, so every download fails.
+                           Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:1")
                            f.TitoloComboBox.Text = "^DJI"
                            Dim historyError = Ui.WithDialog(Sub() f.DownloadButton.PerformClick(), Sub(d) d.Close())
                            Assert.StartsWith("Download data error", Ui.MessageText(historyError))

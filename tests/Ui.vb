@@ -16,7 +16,7 @@ Friend Module Ui
         Environment.SetEnvironmentVariable("http_proxy", "http://127.0.0.1:" & port)
     End Sub
 
-    ''' <summary>Runs body on a new STA thread and rethrows what it throws.</summary>
+    ''' <summary>Runs body on a new STA thread and rethrows what it throws, or fails when it hangs.</summary>
     Sub Run(ByVal body As Action)
         Dim failure As Exception = Nothing
         Dim ui As New Thread(Sub()
@@ -27,8 +27,9 @@ Friend Module Ui
                                  End Try
                              End Sub)
         ui.SetApartmentState(ApartmentState.STA)
+        ui.IsBackground = True
         ui.Start()
-        ui.Join()
+        If Not ui.Join(TimeSpan.FromMinutes(1)) Then Throw New TimeoutException("The windows still wait after a minute.")
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
