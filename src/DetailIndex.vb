@@ -26,6 +26,7 @@ Public Class DetailIndex
             _Image = DownloadImage("http://ichart.finance.yahoo.com/b?s=" + _stockIndex)
             ' On failure DownloadImage returns Nothing, so the picture box keeps the previous
             ' chart.
+            If _Image IsNot Nothing AndAlso StockPicture.Image IsNot Nothing Then StockPicture.Image.Dispose()
             If _Image IsNot Nothing Then StockPicture.Image = _Image
         End Set
     End Property
@@ -75,6 +76,14 @@ Public Class DetailIndex
         Me.Hide()
     End Sub
 
+    Private Sub DetailIndex_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        ' The title bar's close box hides the form too, so that a later chart click shows it again.
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
+    End Sub
+
 
     ''' <summary>
     ''' Period buttons differ only in URL and use the index last set through StockIndex.
@@ -83,6 +92,7 @@ Public Class DetailIndex
         _Image = Nothing
 
         _Image = DownloadImage("http://ichart.finance.yahoo.com/b?s=" + _stockIndex)
+        If _Image IsNot Nothing AndAlso StockPicture.Image IsNot Nothing Then StockPicture.Image.Dispose()
         If _Image IsNot Nothing Then StockPicture.Image = _Image
     End Sub
 
@@ -90,6 +100,7 @@ Public Class DetailIndex
         _Image = Nothing
 
         _Image = DownloadImage("http://ichart.finance.yahoo.com/w?s=" + _stockIndex)
+        If _Image IsNot Nothing AndAlso StockPicture.Image IsNot Nothing Then StockPicture.Image.Dispose()
         If _Image IsNot Nothing Then StockPicture.Image = _Image
     End Sub
 
@@ -97,6 +108,7 @@ Public Class DetailIndex
         _Image = Nothing
 
         _Image = DownloadImage("http://chart.finance.yahoo.com/c/6m/" + _stockIndex)
+        If _Image IsNot Nothing AndAlso StockPicture.Image IsNot Nothing Then StockPicture.Image.Dispose()
         If _Image IsNot Nothing Then StockPicture.Image = _Image
     End Sub
 
@@ -104,6 +116,7 @@ Public Class DetailIndex
         _Image = Nothing
 
         _Image = DownloadImage("http://chart.finance.yahoo.com/c/1y/" + _stockIndex)
+        If _Image IsNot Nothing AndAlso StockPicture.Image IsNot Nothing Then StockPicture.Image.Dispose()
         If _Image IsNot Nothing Then StockPicture.Image = _Image
     End Sub
 
@@ -111,6 +124,7 @@ Public Class DetailIndex
         _Image = Nothing
 
         _Image = DownloadImage("http://chart.finance.yahoo.com/c/5y/" + _stockIndex)
+        If _Image IsNot Nothing AndAlso StockPicture.Image IsNot Nothing Then StockPicture.Image.Dispose()
         If _Image IsNot Nothing Then StockPicture.Image = _Image
     End Sub
 End Class

@@ -165,17 +165,18 @@ Public Class InstantTrade
             _HttpWebRequest.Timeout = 10000
 
             ' Request response:
-            Dim _WebResponse As System.Net.WebResponse = _HttpWebRequest.GetResponse()
+            Using _WebResponse As System.Net.WebResponse = _HttpWebRequest.GetResponse()
 
-            ' ' Open data stream:
-            Dim _WebStream As System.IO.Stream = _WebResponse.GetResponseStream()
+                ' ' Open data stream:
+                Dim _WebStream As System.IO.Stream = _WebResponse.GetResponseStream()
 
-            ' ' convert webstream to image
-            _tmpImage = Image.FromStream(_WebStream)
+                ' ' convert webstream to image
+                _tmpImage = Image.FromStream(_WebStream)
 
-            ' ' Cleanup
-            _WebResponse.Close()
-            _WebResponse.Close()
+                ' ' Cleanup
+                _WebResponse.Close()
+                _WebResponse.Close()
+            End Using
         Catch _Exception As Exception
             MessageBox.Show( _
                     "Download data error from Yahoo! Finanza" + vbNewLine + vbNewLine + _Exception.ToString(), _
@@ -227,6 +228,7 @@ Public Class InstantTrade
             _Image = Nothing
             _Image = DownloadImage("http://ichart.yahoo.com/t?s=" + InstTradeIndex1.Text)
             If Not _Image Is Nothing Then
+                If Not InsTradeChart1.Image Is Nothing Then InsTradeChart1.Image.Dispose()
                 InsTradeChart1.Image = _Image
             End If
 
@@ -250,6 +252,7 @@ Public Class InstantTrade
             _Image = Nothing
             _Image = DownloadImage("http://ichart.yahoo.com/t?s=" + InstTradeIndex2.Text)
             If Not _Image Is Nothing Then
+                If Not InsTradeChart2.Image Is Nothing Then InsTradeChart2.Image.Dispose()
                 InsTradeChart2.Image = _Image
             End If
 
@@ -274,6 +277,7 @@ Public Class InstantTrade
             _Image = Nothing
             _Image = DownloadImage("http://ichart.yahoo.com/t?s=" + InstTradeIndex3.Text)
             If Not _Image Is Nothing Then
+                If Not InsTradeChart3.Image Is Nothing Then InsTradeChart3.Image.Dispose()
                 InsTradeChart3.Image = _Image
             End If
 

@@ -253,7 +253,7 @@ Public Class InstantTradeTests
                    Using f As New InstantTrade()
                        f.Show()
                        f.InstTradeIndex2.Text = ""
-                       ' Ticks that come while the message is open add no second message.
+                       ' Ticks that come while the message is open, as the timer's do on Windows, add no second message.
                        TradeTimer(f).Interval = 50
                        Dim messages = 0
                        Dim tick = GetType(InstantTrade).GetMethod("tradetimer_Tick", BindingFlags.NonPublic Or BindingFlags.Instance)
@@ -293,6 +293,11 @@ Public Class InstantTradeTests
                        Ui.NoDialog(Sub() Ui.Click(f.InsTradeChart2))
                        Assert.True(detail.Visible)
                        Assert.Equal("^IXIC", detail.StockIndex)
+                       ' The title bar's close box, as Close, hides it as well.
+                       detail.Close()
+                       Assert.False(detail.Visible)
+                       Ui.NoDialog(Sub() Ui.Click(f.InsTradeChart3))
+                       Assert.True(detail.Visible)
                    End Using
                End Sub)
     End Sub
