@@ -262,6 +262,7 @@ Public Class InstantTradeTests
                                                        TradeTimer(f).Stop()
                                                        Dim open = Application.OpenForms.Cast(Of Form)().Where(Function(o) o.Modal).ToArray()
                                                        messages = open.Length
+                                                       ' Innermost first, so that each message's loop ends in turn.
                                                        For Each box In open.Reverse()
                                                            box.Close()
                                                        Next
