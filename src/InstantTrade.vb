@@ -9,14 +9,14 @@ Imports System.Xml
 Public Class InstantTrade
 
     ' Inizializzo l'elenco dei titoli
-    Private EsclArray As String()
+    Private StockIndexArray As String()
     Private WithEvents tradetimer As System.Windows.Forms.Timer
     Dim firstTime As Boolean
     ''' <summary>
     ''' Fills the symbol list and the three watched symbols from settings, then starts the refresh
     ''' timer and sets up the two graphs.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub InstantTrade_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Inizializzazione dell'elenco degli indici da controllare
         Dim r As Long
 
@@ -24,11 +24,11 @@ Public Class InstantTrade
 
         ' Entries are not trimmed, so a space after a comma in StockIndexList becomes part of the
         ' symbol.
-        EsclArray = My.Settings.StockIndexList.Split(",")
+        StockIndexArray = My.Settings.StockIndexList.Split(",")
 
         ' Riempio il ComboBox del titolo
-        For r = LBound(EsclArray) To UBound(EsclArray)
-            TitoloComboBox.Items.Add(EsclArray(r))
+        For r = LBound(StockIndexArray) To UBound(StockIndexArray)
+            TitoloComboBox.Items.Add(StockIndexArray(r))
         Next
 
         InstTradeIndex1.Text = My.Settings.IstantStock1
@@ -360,7 +360,7 @@ Public Class InstantTrade
     End Sub
 
     Private Sub ExitButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitButton.Click
-        ' Stored so Form1_Load restores the same three symbols.
+        ' Stored so InstantTrade_Load restores the same three symbols.
         My.Settings.IstantStock1 = InstTradeIndex1.Text
         My.Settings.IstantStock2 = InstTradeIndex2.Text
         My.Settings.IstantStock3 = InstTradeIndex3.Text
