@@ -217,8 +217,8 @@ Public Class InstantTrade
             ' Coloro di rosso o verde dipendendo se è negativo
             If InsTradeVar1.Text < 0.0 Then
                 ' Same red (192,0,0) as the designer uses for a negative change.
-                InsTradeVar1.ForeColor = Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
-                InsTradeVarP1.ForeColor = Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+                InsTradeVar1.ForeColor = Color.FromArgb(192, 0, 0)
+                InsTradeVarP1.ForeColor = Color.FromArgb(192, 0, 0)
             Else
                 InsTradeVar1.ForeColor = Color.ForestGreen
                 InsTradeVarP1.ForeColor = Color.ForestGreen
@@ -242,8 +242,8 @@ Public Class InstantTrade
 
             ' Coloro di rosso o verde dipendendo se è negativo
             If InsTradeVar2.Text < 0.0 Then
-                InsTradeVar2.ForeColor = Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
-                InsTradeVarP2.ForeColor = Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+                InsTradeVar2.ForeColor = Color.FromArgb(192, 0, 0)
+                InsTradeVarP2.ForeColor = Color.FromArgb(192, 0, 0)
             Else
                 InsTradeVar2.ForeColor = Color.ForestGreen
                 InsTradeVarP2.ForeColor = Color.ForestGreen
@@ -267,8 +267,8 @@ Public Class InstantTrade
 
             ' Coloro di rosso o verde dipendendo se è negativo
             If InsTradeVar3.Text < 0.0 Then
-                InsTradeVar3.ForeColor = Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
-                InsTradeVarP3.ForeColor = Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+                InsTradeVar3.ForeColor = Color.FromArgb(192, 0, 0)
+                InsTradeVarP3.ForeColor = Color.FromArgb(192, 0, 0)
             Else
                 InsTradeVar3.ForeColor = Color.ForestGreen
                 InsTradeVarP3.ForeColor = Color.ForestGreen
@@ -407,12 +407,12 @@ Public Class InstantTrade
         If StopStartInstantButton.Text = "Stop Instant Trading" Then
             tradetimer.Stop()
             StopStartInstantButton.Text = "Start Instant Trading"
-            StopStartInstantButton.BackColor = Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+            StopStartInstantButton.BackColor = Color.FromArgb(192, 0, 0)
 
         Else
             tradetimer.Start()
             StopStartInstantButton.Text = "Stop Instant Trading"
-            StopStartInstantButton.BackColor = Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer))
+            StopStartInstantButton.BackColor = Color.FromArgb(0, 192, 0)
         End If
     End Sub
 
