@@ -53,10 +53,6 @@ Public Class DetailIndex
 
                 'Open data stream:
                 _tmpImage = Image.FromStream(_DataStream)
-
-                'Cleanup
-                _WebResponse.Close()
-                _WebResponse.Close()
             End Using
         Catch _Exception As Exception
             ' Error

@@ -152,7 +152,7 @@ Public Class InstantTrade
         Dim _tmpImage As System.Drawing.Image = Nothing
 
         Try
-            ' ' Open a connection
+            ' Open a connection
             Dim _HttpWebRequest As System.Net.HttpWebRequest = DirectCast(System.Net.HttpWebRequest.Create(_URL), System.Net.HttpWebRequest)
 
             _HttpWebRequest.AllowWriteStreamBuffering = True
@@ -167,15 +167,11 @@ Public Class InstantTrade
             ' Request response:
             Using _WebResponse As System.Net.WebResponse = _HttpWebRequest.GetResponse()
 
-                ' ' Open data stream:
+                ' Open data stream:
                 Dim _WebStream As System.IO.Stream = _WebResponse.GetResponseStream()
 
-                ' ' convert webstream to image
+                ' convert webstream to image
                 _tmpImage = Image.FromStream(_WebStream)
-
-                ' ' Cleanup
-                _WebResponse.Close()
-                _WebResponse.Close()
             End Using
         Catch _Exception As Exception
             MessageBox.Show( _
