@@ -21,8 +21,6 @@ Public Class DetailIndex
         End Get
         Set(ByVal value As String)
             _stockIndex = value
-            _Image = Nothing
-
             _Image = DownloadImage("http://ichart.finance.yahoo.com/b?s=" + _stockIndex)
             ' On failure DownloadImage returns Nothing, so the picture box keeps the previous
             ' chart.
@@ -85,40 +83,30 @@ Public Class DetailIndex
     ''' Period buttons differ only in URL and use the index last set through StockIndex.
     ''' </summary>
     Private Sub Button1d_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1d.Click
-        _Image = Nothing
-
         _Image = DownloadImage("http://ichart.finance.yahoo.com/b?s=" + _stockIndex)
         If _Image IsNot Nothing AndAlso StockPicture.Image IsNot Nothing Then StockPicture.Image.Dispose()
         If _Image IsNot Nothing Then StockPicture.Image = _Image
     End Sub
 
     Private Sub Button5d_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5d.Click
-        _Image = Nothing
-
         _Image = DownloadImage("http://ichart.finance.yahoo.com/w?s=" + _stockIndex)
         If _Image IsNot Nothing AndAlso StockPicture.Image IsNot Nothing Then StockPicture.Image.Dispose()
         If _Image IsNot Nothing Then StockPicture.Image = _Image
     End Sub
 
     Private Sub Button6m_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6m.Click
-        _Image = Nothing
-
         _Image = DownloadImage("http://chart.finance.yahoo.com/c/6m/" + _stockIndex)
         If _Image IsNot Nothing AndAlso StockPicture.Image IsNot Nothing Then StockPicture.Image.Dispose()
         If _Image IsNot Nothing Then StockPicture.Image = _Image
     End Sub
 
     Private Sub Button1y_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1y.Click
-        _Image = Nothing
-
         _Image = DownloadImage("http://chart.finance.yahoo.com/c/1y/" + _stockIndex)
         If _Image IsNot Nothing AndAlso StockPicture.Image IsNot Nothing Then StockPicture.Image.Dispose()
         If _Image IsNot Nothing Then StockPicture.Image = _Image
     End Sub
 
     Private Sub Button5y_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5y.Click
-        _Image = Nothing
-
         _Image = DownloadImage("http://chart.finance.yahoo.com/c/5y/" + _stockIndex)
         If _Image IsNot Nothing AndAlso StockPicture.Image IsNot Nothing Then StockPicture.Image.Dispose()
         If _Image IsNot Nothing Then StockPicture.Image = _Image

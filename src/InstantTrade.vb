@@ -221,7 +221,6 @@ Public Class InstantTrade
             End If
 
             ' A failed download returns Nothing, so the PictureBox keeps its previous chart.
-            _Image = Nothing
             _Image = DownloadImage("http://ichart.yahoo.com/t?s=" + InstTradeIndex1.Text)
             If Not _Image Is Nothing Then
                 If Not InsTradeChart1.Image Is Nothing Then InsTradeChart1.Image.Dispose()
@@ -245,7 +244,6 @@ Public Class InstantTrade
                 InsTradeVarP2.ForeColor = Color.ForestGreen
             End If
 
-            _Image = Nothing
             _Image = DownloadImage("http://ichart.yahoo.com/t?s=" + InstTradeIndex2.Text)
             If Not _Image Is Nothing Then
                 If Not InsTradeChart2.Image Is Nothing Then InsTradeChart2.Image.Dispose()
@@ -270,7 +268,6 @@ Public Class InstantTrade
                 InsTradeVarP3.ForeColor = Color.ForestGreen
             End If
 
-            _Image = Nothing
             _Image = DownloadImage("http://ichart.yahoo.com/t?s=" + InstTradeIndex3.Text)
             If Not _Image Is Nothing Then
                 If Not InsTradeChart3.Image Is Nothing Then InsTradeChart3.Image.Dispose()
